@@ -1,0 +1,38 @@
+Public Class StartTests
+    <Fact>
+    Public Sub ProgramStartsIntoForm1WithItsWindowUp()
+        Dim seen As Form1 = Nothing
+        Dim ports As String = Nothing
+        Dim status As String = Nothing
+        Dim ticks As Integer = 0
+        Dim watch As New Timer With {.Interval = 50}
+        ' The window is looked at once it has been up for half a second, then closed.
+        AddHandler watch.Tick, Sub()
+                                   seen = Application.OpenForms.OfType(Of Form1)().FirstOrDefault(Function(f) f.Visible)
+                                   If seen Is Nothing Then Exit Sub
+                                   ticks += 1
+                                   If ticks < 10 Then Exit Sub
+                                   watch.Dispose()
+                                   ports = String.Join(",", seen.ComboBox1.Items.Cast(Of String)())
+                                   status = seen.ToolStripStatusLabel1.Text
+                                   seen.Close()
+                               End Sub
+        watch.Start()
+        GetType(Form1).Assembly.EntryPoint.Invoke(Nothing, {New String() {}})
+
+        Assert.NotNull(seen)
+        Assert.Equal("The Angular Measurement Engine For Golf Clubs", seen.Text)
+        Assert.Equal(String.Join(",", IO.Ports.SerialPort.GetPortNames()), ports)
+        Assert.Equal("Datasets in table: 0", status)
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTitleAndVersion()
+        Using form As New Form1
+            form.Show()
+            Answer("OK")
+            form.AboutToolStripMenuItem.PerformClick()
+            Assert.Contains("The Angular Measurement Engine For Golf Clubs Version 1.0.0.0", Asked.Last())
+        End Using
+    End Sub
+End Class
