@@ -81,6 +81,11 @@ Public Class Form1
                         SerialPort1.PortName = ComboBox1.Text
                         ' Open throws if the port is busy or missing, and the catch reports that.
                         SerialPort1.Open()
+                        ' Mono never raises DataReceived, so there a thread watches the port instead.
+                        If Type.GetType("Mono.Runtime") IsNot Nothing Then
+                            Dim poll As New Threading.Thread(AddressOf PollSerialPort) With {.IsBackground = True}
+                            poll.Start()
+                        End If
                         btnAdd.Enabled = True
                         btnReadAll.Enabled = True
                         btnReadOne.Enabled = True
@@ -112,9 +117,24 @@ Public Class Form1
         strReadData = strReadData + SerialPort1.ReadExisting()
         myUI(strReadData, txtDisplay)
     End Sub
+    ''' <summary>
+    ''' Under Mono this runs on its own thread while the port is open, and calls the DataReceived
+    ''' handler whenever bytes wait. Closing the port, or the form, ends it.
+    ''' </summary>
+    Private Sub PollSerialPort()
+        Try
+            While SerialPort1.IsOpen
+                If SerialPort1.BytesToRead > 0 Then SerialPort1_DataReceived(SerialPort1, Nothing)
+                Threading.Thread.Sleep(10)
+            End While
+        Catch
+        End Try
+    End Sub
     Private Sub btnReadOne_Click(sender As System.Object, e As System.EventArgs) Handles btnReadOne.Click
         strReadData = ""
-        ' The buffer is emptied before the command is sent, so the display shows only this reply.
+        txtDisplay.Text = ""
+        ' The buffer and the display are emptied before the command is sent, so the display shows
+        ' only this reply.
         SerialPort1.WriteLine("ta")
         If AutoAdd.Checked Then
             Timer1.Enabled = True
@@ -123,6 +143,7 @@ Public Class Form1
 
     Private Sub btnReadAll_Click(sender As System.Object, e As System.EventArgs) Handles btnReadAll.Click
         strReadData = ""
+        txtDisplay.Text = ""
         SerialPort1.WriteLine("td")
         If AutoAdd.Checked Then
             Timer1.Enabled = True
