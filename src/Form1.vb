@@ -7,7 +7,7 @@ Public Class Form1
     Private intCounter As Integer = 0
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        If dgClubs.RowCount > 2 Then
+        If dgClubs.RowCount > 1 Then
             If MsgBox("The data grid is not empty, save it?", MsgBoxStyle.YesNo) = vbYes Then
                 ' Setting e.Cancel keeps the form open when overwrite is declined, the dialog is
                 ' cancelled, or the write fails. Answering No to the first question closes without
@@ -237,7 +237,7 @@ Public Class Form1
 
 
     Private Sub SaveToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SaveToolStripMenuItem.Click
-        If dgClubs.RowCount > 2 Then
+        If dgClubs.RowCount > 1 Then
             ' The open-file dialog doubles as the save dialog. CheckFileExists is off so that a
             ' new name can be typed.
             If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
@@ -272,7 +272,7 @@ Public Class Form1
     Private Sub OpenToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OpenToolStripMenuItem.Click
         If OpenFileDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
             If Not OpenFileDialog1.FileName = "" And File.Exists(OpenFileDialog1.FileName) Then
-                If dgClubs.RowCount > 2 Then
+                If dgClubs.RowCount > 1 Then
                     If MsgBox("This will replace all the datasets in table, continue?", MsgBoxStyle.YesNo) = vbNo Then Exit Sub
                 End If
                 Try
@@ -292,7 +292,8 @@ Public Class Form1
                         dgClubs.FirstDisplayedScrollingRowIndex = rowNum
                         dataLine = Split(objFstreamR.ReadLine, ",")
                         For i = 0 To UBound(dataLine)
-                            dgClubs.Rows(rowNum).HeaderCell.Value = rowNum
+                            ' Mono's row header cell takes only a string.
+                            dgClubs.Rows(rowNum).HeaderCell.Value = CStr(rowNum)
                             dgClubs(i, rowNum).Value = dataLine(i)
                         Next
                     End While
@@ -340,7 +341,7 @@ Public Class Form1
         AboutBox1.ShowDialog()
     End Sub
 
-    Private Sub dgClubs_RowStateChanged(sender As System.Object, e As System.Windows.Forms.DataGridViewRowStateChangedEventArgs) Handles dgClubs.RowStateChanged
+    Private Sub dgClubs_RowStateChanged(sender As System.Object, e As System.EventArgs) Handles dgClubs.RowStateChanged, dgClubs.RowsRemoved
         ' The count subtracts 1 to leave out the placeholder new row.
         ToolStripStatusLabel1.Text = "Datasets in table: " & (dgClubs.RowCount - 1)
     End Sub

@@ -35,4 +35,38 @@ Public Class StartTests
             Assert.Contains("The Angular Measurement Engine For Golf Clubs Version 1.0.0.0", Asked.Last())
         End Using
     End Sub
+
+    ' Starts the program as its users do, clicks at each point of its window in turn, and tells
+    ' whether it then ended.
+    Private Shared Function EndsAfterClicks(ParamArray points As Drawing.Point()) As Boolean
+        Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "prj010105vb.exe")
+        Using program = Process.Start("mono", $"""{exe}""")
+            Try
+                Dim window As String = ""
+                WaitFor(Function()
+                            window = Xdotool("search --onlyvisible --name ""^The Angular Measurement Engine For Golf Clubs$""")
+                            Return window <> ""
+                        End Function)
+                For Each p In points
+                    Threading.Thread.Sleep(500)
+                    Xdotool($"mousemove --window {window.Split()(0)} {p.X} {p.Y} click 1")
+                Next
+                Return program.WaitForExit(5000)
+            Finally
+                If Not program.HasExited Then program.Kill()
+            End Try
+        End Using
+    End Function
+
+    Private Shared Function Xdotool(arguments As String) As String
+        Using run = Process.Start(New ProcessStartInfo("xdotool", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Return run.StandardOutput.ReadToEnd().Trim()
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub FileExitAndTheExitButtonEndTheProgram()
+        Assert.True(EndsAfterClicks(New Drawing.Point(29, 11), New Drawing.Point(70, 85)))
+        Assert.True(EndsAfterClicks(New Drawing.Point(121, 489)))
+    End Sub
 End Class
