@@ -1,7 +1,7 @@
 Public NotInheritable Class AboutBox1
 
     Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        ' The title and version come from the assembly attributes set in the project file.
+        ' The title and version come from the assembly's attributes; the title is set in the project file.
         Me.Text = "About " & My.Application.Info.Title
         LabelProductName.Text = My.Application.Info.Title
         LabelVersion.Text = "Version " & My.Application.Info.Version.ToString
