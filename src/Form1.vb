@@ -67,7 +67,8 @@ Public Class Form1
         End If
     End Sub
     Private Sub btnExit_Click(sender As System.Object, e As System.EventArgs) Handles btnExit.Click
-        End
+        ' Closing the main form raises FormClosing, so a table that holds data is offered for saving.
+        Me.Close()
     End Sub
 
     Private Sub cmdSwitch_Click(sender As System.Object, e As System.EventArgs) Handles cmdSwitch.Click

@@ -36,9 +36,9 @@ Public Class StartTests
         End Using
     End Sub
 
-    ' Starts the program as its users do, clicks at each point of its window in turn, and tells
-    ' whether it then ended.
-    Private Shared Function EndsAfterClicks(ParamArray points As Drawing.Point()) As Boolean
+    ' Starts the program as its users do, runs each xdotool command on its window in turn ({0} is
+    ' the window), and tells whether it then ended.
+    Private Shared Function EndsAfter(ParamArray commands As String()) As Boolean
         Dim exe = IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "prj010105vb.exe")
         Using program = Process.Start("mono", $"""{exe}""")
             Try
@@ -47,15 +47,19 @@ Public Class StartTests
                             window = Xdotool("search --onlyvisible --name ""^The Angular Measurement Engine For Golf Clubs$""")
                             Return window <> ""
                         End Function)
-                For Each p In points
+                For Each c In commands
                     Threading.Thread.Sleep(500)
-                    Xdotool($"mousemove --window {window.Split()(0)} {p.X} {p.Y} click 1")
+                    Xdotool(String.Format(c, window.Split()(0)))
                 Next
                 Return program.WaitForExit(5000)
             Finally
                 If Not program.HasExited Then program.Kill()
             End Try
         End Using
+    End Function
+
+    Private Shared Function Click(x As Integer, y As Integer) As String
+        Return $"mousemove --window {{0}} {x} {y} click 1"
     End Function
 
     Private Shared Function Xdotool(arguments As String) As String
@@ -66,7 +70,9 @@ Public Class StartTests
 
     <Fact>
     Public Sub FileExitAndTheExitButtonEndTheProgram()
-        Assert.True(EndsAfterClicks(New Drawing.Point(29, 11), New Drawing.Point(70, 85)))
-        Assert.True(EndsAfterClicks(New Drawing.Point(121, 489)))
+        Assert.True(EndsAfter(Click(29, 11), Click(70, 85)))
+        Assert.True(EndsAfter(Click(121, 489)))
+        ' A club typed into the table's first row makes the Exit button ask to save it first.
+        Assert.False(EndsAfter(Click(302, 95), "type D", Click(121, 489)))
     End Sub
 End Class
