@@ -5,6 +5,7 @@ Public Class Form1
     Private strReadData As String
     Public Delegate Sub myUICallback(ByVal str As String, ByVal ctl As Control)
     Private intCounter As Integer = 0
+    Private objReadLock As New Object
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         If dgClubs.RowCount > 1 Then
@@ -21,18 +22,18 @@ Public Class Form1
                             End If
                         End If
                         Try
-                            Dim objFstreamW As StreamWriter = File.CreateText(OpenFileDialog1.FileName)
-                            ' The last grid row is the placeholder new row, so stopping at
-                            ' RowCount - 2 writes only data rows.
-                            For i As Integer = 0 To dgClubs.RowCount - 2
-                                objFstreamW.WriteLine(
-                                    dgClubs(0, i).Value & "," &
-                                    dgClubs(1, i).Value & "," &
-                                    dgClubs(2, i).Value & "," &
-                                    dgClubs(3, i).Value & "," &
-                                    dgClubs(4, i).Value)
-                            Next
-                            objFstreamW.Close()
+                            Using objFstreamW As StreamWriter = File.CreateText(OpenFileDialog1.FileName)
+                                ' The last grid row is the placeholder new row, so stopping at
+                                ' RowCount - 2 writes only data rows.
+                                For i As Integer = 0 To dgClubs.RowCount - 2
+                                    objFstreamW.WriteLine(
+                                        dgClubs(0, i).Value & "," &
+                                        dgClubs(1, i).Value & "," &
+                                        dgClubs(2, i).Value & "," &
+                                        dgClubs(3, i).Value & "," &
+                                        dgClubs(4, i).Value)
+                                Next
+                            End Using
                             MsgBox("File Saved.")
                         Catch ex As Exception
                             MsgBox(ex.Message)
@@ -59,9 +60,10 @@ Public Class Form1
     End Sub
     Private Sub myUI(ByVal str As String, ByVal ctl As Control)
         ' This can be called from the serial thread. It re-enters itself on the UI thread through
-        ' Invoke, so the control is only written from the thread that owns it.
+        ' BeginInvoke, so the control is only written from the thread that owns it, and the serial
+        ' thread never waits for a UI thread that may be closing the port.
         If Me.InvokeRequired Then
-            Me.Invoke(New myUICallback(AddressOf myUI), New Object() {str, ctl})
+            Me.BeginInvoke(New myUICallback(AddressOf myUI), New Object() {str, ctl})
         Else
             ctl.Text = str
         End If
@@ -115,8 +117,10 @@ Public Class Form1
     ''' read command resets the buffer.
     ''' </summary>
     Private Sub SerialPort1_DataReceived(sender As System.Object, e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort1.DataReceived
-        strReadData = strReadData + SerialPort1.ReadExisting()
-        myUI(strReadData, txtDisplay)
+        SyncLock objReadLock
+            strReadData = strReadData + SerialPort1.ReadExisting()
+            myUI(strReadData, txtDisplay)
+        End SyncLock
     End Sub
     ''' <summary>
     ''' Under Mono this runs on its own thread while the port is open, and calls the DataReceived
@@ -132,7 +136,9 @@ Public Class Form1
         End Try
     End Sub
     Private Sub btnReadOne_Click(sender As System.Object, e As System.EventArgs) Handles btnReadOne.Click
-        strReadData = ""
+        SyncLock objReadLock
+            strReadData = ""
+        End SyncLock
         txtDisplay.Text = ""
         ' The buffer and the display are emptied before the command is sent, so the display shows
         ' only this reply.
@@ -143,7 +149,9 @@ Public Class Form1
     End Sub
 
     Private Sub btnReadAll_Click(sender As System.Object, e As System.EventArgs) Handles btnReadAll.Click
-        strReadData = ""
+        SyncLock objReadLock
+            strReadData = ""
+        End SyncLock
         txtDisplay.Text = ""
         SerialPort1.WriteLine("td")
         If AutoAdd.Checked Then
@@ -249,18 +257,18 @@ Public Class Form1
                         End If
                     End If
                     Try
-                        Dim objFstreamW As StreamWriter = File.CreateText(OpenFileDialog1.FileName)
-                        ' The last grid row is the placeholder new row, so stopping at RowCount -
-                        ' 2 writes only data rows.
-                        For i As Integer = 0 To dgClubs.RowCount - 2
-                            objFstreamW.WriteLine(
-                                dgClubs(0, i).Value & "," &
-                                dgClubs(1, i).Value & "," &
-                                dgClubs(2, i).Value & "," &
-                                dgClubs(3, i).Value & "," &
-                                dgClubs(4, i).Value)
-                        Next
-                        objFstreamW.Close()
+                        Using objFstreamW As StreamWriter = File.CreateText(OpenFileDialog1.FileName)
+                            ' The last grid row is the placeholder new row, so stopping at RowCount -
+                            ' 2 writes only data rows.
+                            For i As Integer = 0 To dgClubs.RowCount - 2
+                                objFstreamW.WriteLine(
+                                    dgClubs(0, i).Value & "," &
+                                    dgClubs(1, i).Value & "," &
+                                    dgClubs(2, i).Value & "," &
+                                    dgClubs(3, i).Value & "," &
+                                    dgClubs(4, i).Value)
+                            Next
+                        End Using
                         MsgBox("File saved.")
                     Catch ex As Exception
                         MsgBox(ex.Message)
@@ -277,28 +285,28 @@ Public Class Form1
                     If MsgBox("This will replace all the datasets in table, continue?", MsgBoxStyle.YesNo) = vbNo Then Exit Sub
                 End If
                 Try
-                    Dim objFstreamR As New StreamReader(OpenFileDialog1.FileName)
-                    Dim rowNum As Integer
-                    Dim dataLine As String()
-                    ' Existing rows are cleared before reading, so the file replaces the table
-                    ' rather than appending to it.
-                    dgClubs.Rows.Clear()
-                    Dim i As Integer
-                    ' Peek returns -1 at end of file, which ends the loop. Field i goes to column
-                    ' i, so a line with more than five fields throws, and the catch keeps the rows
-                    ' loaded so far.
-                    While objFstreamR.Peek > 0
-                        dgClubs.Rows.Add()
-                        rowNum = dgClubs.NewRowIndex - 1
-                        dgClubs.FirstDisplayedScrollingRowIndex = rowNum
-                        dataLine = Split(objFstreamR.ReadLine, ",")
-                        For i = 0 To UBound(dataLine)
-                            ' Mono's row header cell takes only a string.
-                            dgClubs.Rows(rowNum).HeaderCell.Value = CStr(rowNum)
-                            dgClubs(i, rowNum).Value = dataLine(i)
-                        Next
-                    End While
-                    objFstreamR.Close()
+                    Using objFstreamR As New StreamReader(OpenFileDialog1.FileName)
+                        Dim rowNum As Integer
+                        Dim dataLine As String()
+                        ' Existing rows are cleared before reading, so the file replaces the table
+                        ' rather than appending to it.
+                        dgClubs.Rows.Clear()
+                        Dim i As Integer
+                        ' Peek returns -1 at end of file, which ends the loop. Field i goes to column
+                        ' i, so a line with more than five fields throws, and the catch keeps the rows
+                        ' loaded so far.
+                        While objFstreamR.Peek > 0
+                            dgClubs.Rows.Add()
+                            rowNum = dgClubs.NewRowIndex - 1
+                            dgClubs.FirstDisplayedScrollingRowIndex = rowNum
+                            dataLine = Split(objFstreamR.ReadLine, ",")
+                            For i = 0 To UBound(dataLine)
+                                ' Mono's row header cell takes only a string.
+                                dgClubs.Rows(rowNum).HeaderCell.Value = CStr(rowNum)
+                                dgClubs(i, rowNum).Value = dataLine(i)
+                            Next
+                        End While
+                    End Using
                 Catch ex As Exception
                     MsgBox(ex.Message)
                 End Try
