@@ -48,12 +48,9 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Dim Str As String() = Nothing
         Dim port As String
 
-        Str = SerialPort.GetPortNames()
-
-        For Each port In Str
+        For Each port In SerialPort.GetPortNames()
             ComboBox1.Items.Add(port)
         Next
         btnAdd.PerformClick()
